@@ -2,6 +2,8 @@ Option Strict On
 Option Explicit On
 
 
+Namespace My.Resources
+
 '''<summary>
 '''  Clase de recurso fuertemente tipado, para buscar cadenas traducidas, etc.
 '''</summary>
@@ -42,4 +44,509 @@ Friend Module LocalizedResources
             resourceCulture = value
         End Set
     End Property
+
+    Friend ReadOnly Property AcercaDeVersion() As String
+        Get
+            Return Resources.GetString("AcercaDeVersion", resourceCulture)
+        End Get
+    End Property
+
+    Friend ReadOnly Property AcercaDeVersion2() As String
+        Get
+            Return Resources.GetString("AcercaDeVersion2", resourceCulture)
+        End Get
+    End Property
+
+    Friend ReadOnly Property ActualBalance() As String
+        Get
+            Return Resources.GetString("ActualBalance", resourceCulture)
+        End Get
+    End Property
+
+    Friend ReadOnly Property AddMoney() As String
+        Get
+            Return Resources.GetString("AddMoney", resourceCulture)
+        End Get
+    End Property
+
+    Friend ReadOnly Property AllowedBand() As String
+        Get
+            Return Resources.GetString("AllowedBand", resourceCulture)
+        End Get
+    End Property
+
+    Friend ReadOnly Property AskPrint() As String
+        Get
+            Return Resources.GetString("AskPrint", resourceCulture)
+        End Get
+    End Property
+
+    Friend ReadOnly Property AskRevNum() As String
+        Get
+            Return Resources.GetString("AskRevNum", resourceCulture)
+        End Get
+    End Property
+
+    Friend ReadOnly Property BalanceKey() As String
+        Get
+            Return Resources.GetString("BalanceKey", resourceCulture)
+        End Get
+    End Property
+
+    Friend ReadOnly Property Cancel() As String
+        Get
+            Return Resources.GetString("Cancel", resourceCulture)
+        End Get
+    End Property
+
+    Friend ReadOnly Property Cancelling() As String
+        Get
+            Return Resources.GetString("Cancelling", resourceCulture)
+        End Get
+    End Property
+
+    Friend ReadOnly Property CarrierLabel() As String
+        Get
+            Return Resources.GetString("CarrierLabel", resourceCulture)
+        End Get
+    End Property
+
+    Friend ReadOnly Property CheckDefault() As String
+        Get
+            Return Resources.GetString("CheckDefault", resourceCulture)
+        End Get
+    End Property
+
+    Friend ReadOnly Property ClosingApp() As String
+        Get
+            Return Resources.GetString("ClosingApp", resourceCulture)
+        End Get
+    End Property
+
+    Friend ReadOnly Property CompanyIs() As String
+        Get
+            Return Resources.GetString("CompanyIs", resourceCulture)
+        End Get
+    End Property
+
+    Friend ReadOnly Property DOneAllData() As String
+        Get
+            Return Resources.GetString("DOneAllData", resourceCulture)
+        End Get
+    End Property
+
+    Friend ReadOnly Property DataUpdateDone() As String
+        Get
+            Return Resources.GetString("DataUpdateDone", resourceCulture)
+        End Get
+    End Property
+
+    Friend ReadOnly Property DateLabel() As String
+        Get
+            Return Resources.GetString("DateLabel", resourceCulture)
+        End Get
+    End Property
+
+    Friend ReadOnly Property DeviceInfo() As String
+        Get
+            Return Resources.GetString("DeviceInfo", resourceCulture)
+        End Get
+    End Property
+
+    Friend ReadOnly Property Enter() As String
+        Get
+            Return Resources.GetString("Enter", resourceCulture)
+        End Get
+    End Property
+
+    Friend ReadOnly Property Equipment() As String
+        Get
+            Return Resources.GetString("Equipment", resourceCulture)
+        End Get
+    End Property
+
+    Friend ReadOnly Property ErrorPrefix() As String
+        Get
+            Return Resources.GetString("ErrorPrefix", resourceCulture)
+        End Get
+    End Property
+
+    Friend ReadOnly Property ErrorStatus() As String
+        Get
+            Return Resources.GetString("ErrorStatus", resourceCulture)
+        End Get
+    End Property
+
+    Friend ReadOnly Property FolioKey() As String
+        Get
+            Return Resources.GetString("FolioKey", resourceCulture)
+        End Get
+    End Property
+
+    Friend ReadOnly Property FolioLabel() As String
+        Get
+            Return Resources.GetString("FolioLabel", resourceCulture)
+        End Get
+    End Property
+
+    Friend ReadOnly Property LackingNumber() As String
+        Get
+            Return Resources.GetString("LackingNumber", resourceCulture)
+        End Get
+    End Property
+
+    Friend ReadOnly Property LackingOperator() As String
+        Get
+            Return Resources.GetString("LackingOperator", resourceCulture)
+        End Get
+    End Property
+
+    Friend ReadOnly Property LackingPassword() As String
+        Get
+            Return Resources.GetString("LackingPassword", resourceCulture)
+        End Get
+    End Property
+
+    Friend ReadOnly Property Lada() As String
+        Get
+            Return Resources.GetString("Lada", resourceCulture)
+        End Get
+    End Property
+
+    Friend ReadOnly Property LakingBalance() As String
+        Get
+            Return Resources.GetString("LakingBalance", resourceCulture)
+        End Get
+    End Property
+
+    Friend ReadOnly Property LakingPassOrUser() As String
+        Get
+            Return Resources.GetString("LakingPassOrUser", resourceCulture)
+        End Get
+    End Property
+
+    Friend ReadOnly Property LastCharged() As String
+        Get
+            Return Resources.GetString("LastCharged", resourceCulture)
+        End Get
+    End Property
+
+    Friend ReadOnly Property LastNumberKey() As String
+        Get
+            Return Resources.GetString("LastNumberKey", resourceCulture)
+        End Get
+    End Property
+
+    Friend ReadOnly Property MessageKey() As String
+        Get
+            Return Resources.GetString("MessageKey", resourceCulture)
+        End Get
+    End Property
+
+    Friend ReadOnly Property NewLine() As String
+        Get
+            Return Resources.GetString("NewLine", resourceCulture)
+        End Get
+    End Property
+
+    Friend ReadOnly Property NoNumberCarrier() As String
+        Get
+            Return Resources.GetString("NoNumberCarrier", resourceCulture)
+        End Get
+    End Property
+
+    Friend ReadOnly Property NoRec() As String
+        Get
+            Return Resources.GetString("NoRec", resourceCulture)
+        End Get
+    End Property
+
+    Friend ReadOnly Property Num2() As String
+        Get
+            Return Resources.GetString("Num2", resourceCulture)
+        End Get
+    End Property
+
+    Friend ReadOnly Property OKStat() As String
+        Get
+            Return Resources.GetString("OKStat", resourceCulture)
+        End Get
+    End Property
+
+    Friend ReadOnly Property Param0() As String
+        Get
+            Return Resources.GetString("Param0", resourceCulture)
+        End Get
+    End Property
+
+    Friend ReadOnly Property Param04() As String
+        Get
+            Return Resources.GetString("Param04", resourceCulture)
+        End Get
+    End Property
+
+    Friend ReadOnly Property Param05() As String
+        Get
+            Return Resources.GetString("Param05", resourceCulture)
+        End Get
+    End Property
+
+    Friend ReadOnly Property Param06() As String
+        Get
+            Return Resources.GetString("Param06", resourceCulture)
+        End Get
+    End Property
+
+    Friend ReadOnly Property Param07() As String
+        Get
+            Return Resources.GetString("Param07", resourceCulture)
+        End Get
+    End Property
+
+    Friend ReadOnly Property Pass() As String
+        Get
+            Return Resources.GetString("Pass", resourceCulture)
+        End Get
+    End Property
+
+    Friend ReadOnly Property PayUrlKey() As String
+        Get
+            Return Resources.GetString("PayUrlKey", resourceCulture)
+        End Get
+    End Property
+
+    Friend ReadOnly Property PayloadKey() As String
+        Get
+            Return Resources.GetString("PayloadKey", resourceCulture)
+        End Get
+    End Property
+
+    Friend ReadOnly Property ProductCodes() As String
+        Get
+            Return Resources.GetString("ProductCodes", resourceCulture)
+        End Get
+    End Property
+
+    Friend ReadOnly Property Qty() As String
+        Get
+            Return Resources.GetString("Qty", resourceCulture)
+        End Get
+    End Property
+
+    Friend ReadOnly Property QtyLabel() As String
+        Get
+            Return Resources.GetString("QtyLabel", resourceCulture)
+        End Get
+    End Property
+
+    Friend ReadOnly Property RechargeDone() As String
+        Get
+            Return Resources.GetString("RechargeDone", resourceCulture)
+        End Get
+    End Property
+
+    Friend ReadOnly Property ResultKey() As String
+        Get
+            Return Resources.GetString("ResultKey", resourceCulture)
+        End Get
+    End Property
+
+    Friend ReadOnly Property RetryNumberPlease() As String
+        Get
+            Return Resources.GetString("RetryNumberPlease", resourceCulture)
+        End Get
+    End Property
+
+    Friend ReadOnly Property RevNumActiveOK() As String
+        Get
+            Return Resources.GetString("RevNumActiveOK", resourceCulture)
+        End Get
+    End Property
+
+    Friend ReadOnly Property RevNumDesacOK() As String
+        Get
+            Return Resources.GetString("RevNumDesacOK", resourceCulture)
+        End Get
+    End Property
+
+    Friend ReadOnly Property ServerUrl() As String
+        Get
+            Return Resources.GetString("ServerUrl", resourceCulture)
+        End Get
+    End Property
+
+    Friend ReadOnly Property StatusKey() As String
+        Get
+            Return Resources.GetString("StatusKey", resourceCulture)
+        End Get
+    End Property
+
+    Friend ReadOnly Property TimeExc() As String
+        Get
+            Return Resources.GetString("TimeExc", resourceCulture)
+        End Get
+    End Property
+
+    Friend ReadOnly Property UnassignedOperator() As String
+        Get
+            Return Resources.GetString("UnassignedOperator", resourceCulture)
+        End Get
+    End Property
+
+    Friend ReadOnly Property UpdateDone2() As String
+        Get
+            Return Resources.GetString("UpdateDone2", resourceCulture)
+        End Get
+    End Property
+
+    Friend ReadOnly Property User() As String
+        Get
+            Return Resources.GetString("User", resourceCulture)
+        End Get
+    End Property
+
+    Friend ReadOnly Property VerifyFields() As String
+        Get
+            Return Resources.GetString("VerifyFields", resourceCulture)
+        End Get
+    End Property
+
+    Friend ReadOnly Property Verifying() As String
+        Get
+            Return Resources.GetString("Verifying", resourceCulture)
+        End Get
+    End Property
+
+    Friend ReadOnly Property VersionName() As String
+        Get
+            Return Resources.GetString("VersionName", resourceCulture)
+        End Get
+    End Property
+
+    Friend ReadOnly Property allowReset() As String
+        Get
+            Return Resources.GetString("allowReset", resourceCulture)
+        End Get
+    End Property
+
+    Friend ReadOnly Property appSettings() As String
+        Get
+            Return Resources.GetString("appSettings", resourceCulture)
+        End Get
+    End Property
+
+    Friend ReadOnly Property checkSaldo() As String
+        Get
+            Return Resources.GetString("checkSaldo", resourceCulture)
+        End Get
+    End Property
+
+    Friend ReadOnly Property common() As String
+        Get
+            Return Resources.GetString("common", resourceCulture)
+        End Get
+    End Property
+
+    Friend ReadOnly Property confirmQty() As String
+        Get
+            Return Resources.GetString("confirmQty", resourceCulture)
+        End Get
+    End Property
+
+    Friend ReadOnly Property confirmString() As String
+        Get
+            Return Resources.GetString("confirmString", resourceCulture)
+        End Get
+    End Property
+
+    Friend ReadOnly Property confirmString2() As String
+        Get
+            Return Resources.GetString("confirmString2", resourceCulture)
+        End Get
+    End Property
+
+    Friend ReadOnly Property dateFormat() As String
+        Get
+            Return Resources.GetString("dateFormat", resourceCulture)
+        End Get
+    End Property
+
+    Friend ReadOnly Property none() As String
+        Get
+            Return Resources.GetString("none", resourceCulture)
+        End Get
+    End Property
+
+    Friend ReadOnly Property pagarAlgo0() As String
+        Get
+            Return Resources.GetString("pagarAlgo0", resourceCulture)
+        End Get
+    End Property
+
+    Friend ReadOnly Property pagarAlgo1() As String
+        Get
+            Return Resources.GetString("pagarAlgo1", resourceCulture)
+        End Get
+    End Property
+
+    Friend ReadOnly Property pagarAlgo2() As String
+        Get
+            Return Resources.GetString("pagarAlgo2", resourceCulture)
+        End Get
+    End Property
+
+    Friend ReadOnly Property pagarAlgo3() As String
+        Get
+            Return Resources.GetString("pagarAlgo3", resourceCulture)
+        End Get
+    End Property
+
+    Friend ReadOnly Property pedirNumero() As String
+        Get
+            Return Resources.GetString("pedirNumero", resourceCulture)
+        End Get
+    End Property
+
+    Friend ReadOnly Property reportar() As String
+        Get
+            Return Resources.GetString("reportar", resourceCulture)
+        End Get
+    End Property
+
+    Friend ReadOnly Property saldotodo() As String
+        Get
+            Return Resources.GetString("saldotodo", resourceCulture)
+        End Get
+    End Property
+
+    Friend ReadOnly Property space() As String
+        Get
+            Return Resources.GetString("space", resourceCulture)
+        End Get
+    End Property
+
+    Friend ReadOnly Property ssAppSettings() As String
+        Get
+            Return Resources.GetString("ssAppSettings", resourceCulture)
+        End Get
+    End Property
+
+    Friend ReadOnly Property ssCheckbox() As String
+        Get
+            Return Resources.GetString("ssCheckbox", resourceCulture)
+        End Get
+    End Property
+
+    Friend ReadOnly Property telcel() As String
+        Get
+            Return Resources.GetString("telcel", resourceCulture)
+        End Get
+    End Property
+
+    Friend ReadOnly Property yes() As String
+        Get
+            Return Resources.GetString("yes", resourceCulture)
+        End Get
+    End Property
 End Module
+End Namespace

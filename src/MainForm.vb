@@ -628,8 +628,8 @@ Public Class MainForm
     End Sub
 
     Public Function ShowReport(dateInput As Date) As Object
-        Wait.Visible = False
-        Wait.Refresh()
+        ReportForm.Visible = False
+        ReportForm.Refresh()
 
         ' Create report date
         dateInput = CDate(My.Resources.space + Format(dateInput, My.Resources.dateFormat))
@@ -640,9 +640,9 @@ Public Class MainForm
         sameDate = CStr(SystemHelpers.ExtractTaggedValue(My.Resources.MessageKey, sameDate))
 
         ' Show form
-        Wait.Label1.Text = sameDate
-        ' Wait is shown modeless and owned by this form, with the server message as its text.
-        Wait.Show(Me)
+        ReportForm.OutputTextBox.Text = sameDate
+        ' The report window is shown modeless and owned by this form, with the server message as its text.
+        ReportForm.Show(Me)
 
         Return Nothing
     End Function

@@ -6,6 +6,6 @@ Public Class ReportForm
 
     Private Sub GenerateButton_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles GenerateButton.Click
         ' DatePicker.Value carries the current time of day along with the chosen date.
-        OpPais.ObtenerReportes(DatePicker.Value)
+        MainForm.ShowReport(DatePicker.Value)
     End Sub
 End Class

@@ -68,8 +68,8 @@ Module SystemHelpers
     ''' </summary>
     Function LoadServerItems(ByVal type As String)
 
-        OpPais.cbo.Items.Clear()
-        OpPais.cbo.Items.Add("Todos Los Paises")
+        MainForm.CarrierList.Items.Clear()
+        MainForm.CarrierList.Items.Add("Todos Los Paises")
         Dim reportes As String
         reportes = ExtractTaggedValue("etiqueta", RequestPayload)
         Dim operadoras As String
@@ -77,9 +77,9 @@ Module SystemHelpers
         ' An empty list still splits into one blank entry.
         Dim conty() As String = operadoras.Split("|"c)
         For i As Integer = 0 To conty.Length - 1
-            OpPais.cbo.Items.Add(conty(i))
+            MainForm.CarrierList.Items.Add(conty(i))
         Next i
-        OpPais.cbo.SelectedIndex = 0
+        MainForm.CarrierList.SelectedIndex = 0
 
     End Function
 
