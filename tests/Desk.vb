@@ -1,0 +1,98 @@
+Imports System.Reflection
+Imports System.Threading
+
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
+''' <summary>
+''' Runs the program's form on one UI thread, as its message loop would, and answers each message or
+''' input box that it opens with the next answer a test gave (OK when none is left), keeping the texts.
+''' </summary>
+Public Class Desk
+    Public Shared ReadOnly Texts As New List(Of String)
+    Private Shared ReadOnly Answers As New Queue(Of DialogResult)
+    Private Shared ReadOnly Anchor As New Lazy(Of Control)(AddressOf StartUiThread)
+
+    Private Shared Function StartUiThread() As Control
+        Dim created As Control = Nothing
+        Dim ready As New ManualResetEvent(False)
+        Dim ui As New Thread(Sub()
+                                 created = New Control()
+                                 created.CreateControl()
+                                 Dim timer As New Windows.Forms.Timer With {.Interval = 50}
+                                 AddHandler timer.Tick, AddressOf AnswerDialogs
+                                 timer.Start()
+                                 ready.Set()
+                                 Application.Run()
+                             End Sub)
+        ui.SetApartmentState(ApartmentState.STA)
+        ui.IsBackground = True
+        ui.Start()
+        ready.WaitOne()
+        Return created
+    End Function
+
+    Public Shared Sub Run(action As Action, ParamArray answersInOrder As DialogResult())
+        Texts.Clear()
+        Answers.Clear()
+        For Each answer In answersInOrder
+            Answers.Enqueue(answer)
+        Next
+        Anchor.Value.Invoke(action)
+    End Sub
+
+    Private Shared Sub AnswerDialogs(sender As Object, e As EventArgs)
+        For Each dialog As Form In New ArrayList(Application.OpenForms)
+            If dialog.Modal Then
+                Dim text = dialog.GetType().GetField("msgbox_text", BindingFlags.NonPublic Or BindingFlags.Instance)
+                Texts.Add(If(text Is Nothing, dialog.Controls.OfType(Of TextBox)().First().Text, CStr(text.GetValue(dialog))))
+                dialog.DialogResult = If(Answers.Count > 0, Answers.Dequeue(), DialogResult.OK)
+            End If
+        Next
+    End Sub
+
+    ''' <summary>The main form that My.Application creates: its default instance, which belongs to the UI thread.</summary>
+    Public Shared ReadOnly Property Main As Global.App.MainForm
+        Get
+            Return CType(Anchor.Value.Invoke(Function() Global.App.My.MyProject.Forms.MainForm), Global.App.MainForm)
+        End Get
+    End Property
+
+    ''' <summary>Closes the running program, if any, and starts it again with the settings saved so far.</summary>
+    Public Shared Sub Start(ParamArray answersInOrder As DialogResult())
+        Run(Sub()
+                Global.App.My.MyProject.Forms.MainForm = Nothing
+                Main.Show()
+            End Sub, answersInOrder)
+    End Sub
+
+    ''' <summary>Starts the program with no saved settings and logs in.</summary>
+    Public Shared Sub LogIn(Optional user As String = "tienda", Optional password As String = "tienda123")
+        ForgetSettings()
+        Start()
+        Run(Sub()
+                Main.TextBox1.Text = user
+                Main.TextBox2.Text = password
+                Main.Button1.PerformClick()
+            End Sub)
+    End Sub
+
+    Public Shared Sub ForgetSettings()
+        For Each program In {Global.App.My.Resources.appSettings, "App"}
+            Try
+                DeleteSetting(program)
+            Catch ex As ArgumentException
+            End Try
+        Next
+    End Sub
+
+    ''' <summary>The value of a private field of the main form.</summary>
+    Public Shared Function Field(name As String) As Object
+        Return GetType(Global.App.MainForm).GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Main)
+    End Function
+
+    ''' <summary>The rows that the recharge server stand-in recorded in one of its files.</summary>
+    Public Shared Function Records(name As String) As String()
+        Dim file = Path.Combine(Environment.GetEnvironmentVariable("RECORDS"), name)
+        Return If(IO.File.Exists(file), IO.File.ReadAllLines(file), New String() {})
+    End Function
+End Class
