@@ -66,18 +66,39 @@ Public Class Desk
     End Sub
 
     ''' <summary>Starts the program with no saved settings and logs in.</summary>
-    Public Shared Sub LogIn(Optional user As String = "tienda", Optional password As String = "tienda123")
+    Public Shared Sub LogIn(user As String, password As String, ParamArray answersInOrder As DialogResult())
         ForgetSettings()
         Start()
         Run(Sub()
                 Main.TextBox1.Text = user
                 Main.TextBox2.Text = password
                 Main.Button1.PerformClick()
-            End Sub)
+            End Sub, answersInOrder)
     End Sub
 
+    Public Shared Sub LogIn()
+        LogIn("tienda", "tienda123")
+    End Sub
+
+    ''' <summary>Fills in a recharge and asks for it with Button2, confirming it.</summary>
+    Public Shared Sub Recharge(carrier As String, number As String, amount As String)
+        Run(Sub()
+                Main.CarrierList.SelectedItem = carrier
+                Main.Num1.Text = number
+                Main.Num2.Text = number
+                Main.QtyList.SelectedItem = amount
+                Main.Button2.PerformClick()
+            End Sub, DialogResult.Yes)
+    End Sub
+
+    Public Shared ReadOnly Property Report As Global.App.ReportForm
+        Get
+            Return CType(Anchor.Value.Invoke(Function() Global.App.My.MyProject.Forms.ReportForm), Global.App.ReportForm)
+        End Get
+    End Property
+
     Public Shared Sub ForgetSettings()
-        For Each program In {Global.App.My.Resources.appSettings, "App"}
+        For Each program In {Resource.appSettings, "App"}
             Try
                 DeleteSetting(program)
             Catch ex As ArgumentException
@@ -85,14 +106,13 @@ Public Class Desk
         Next
     End Sub
 
-    ''' <summary>The value of a private field of the main form.</summary>
-    Public Shared Function Field(name As String) As Object
-        Return GetType(Global.App.MainForm).GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(Main)
-    End Function
+    Public Shared Sub SetField(name As String, value As Object)
+        GetType(Global.App.MainForm).GetField(name, BindingFlags.NonPublic Or BindingFlags.Instance).SetValue(Main, value)
+    End Sub
 
-    ''' <summary>The rows that the recharge server stand-in recorded in one of its files.</summary>
-    Public Shared Function Records(name As String) As String()
+    ''' <summary>The rows that the recharge server stand-in recorded in one of its files, split in fields.</summary>
+    Public Shared Function Records(name As String) As String()()
         Dim file = Path.Combine(Environment.GetEnvironmentVariable("RECORDS"), name)
-        Return If(IO.File.Exists(file), IO.File.ReadAllLines(file), New String() {})
+        Return If(IO.File.Exists(file), IO.File.ReadAllLines(file), New String() {}).Select(Function(r) r.Split("|"c)).ToArray()
     End Function
 End Class
