@@ -1,6 +1,3 @@
-Imports System.Reflection
-Imports System.Threading
-
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 ''' <summary>
@@ -40,6 +37,20 @@ Public Class Desk
         Anchor.Value.Invoke(action)
     End Sub
 
+    ''' <summary>My.Forms keeps its default instances per thread: these are the UI thread's.</summary>
+    Private Shared Function OnUi(Of T)(getter As Func(Of T)) As T
+        Return CType(Anchor.Value.Invoke(getter), T)
+    End Function
+
+    ''' <summary>Waits until the condition holds or the seconds have passed, and tells which.</summary>
+    Public Shared Function WaitFor(condition As Func(Of Boolean), seconds As Integer) As Boolean
+        Dim deadline = Now.AddSeconds(seconds)
+        Do Until condition() Or Now > deadline
+            Thread.Sleep(200)
+        Loop
+        Return condition()
+    End Function
+
     Private Shared Sub AnswerDialogs(sender As Object, e As EventArgs)
         For Each dialog As Form In New ArrayList(Application.OpenForms)
             If dialog.Modal Then
@@ -50,10 +61,10 @@ Public Class Desk
         Next
     End Sub
 
-    ''' <summary>The main form that My.Application creates: its default instance, which belongs to the UI thread.</summary>
+    ''' <summary>The main form that My.Application creates: its default instance.</summary>
     Public Shared ReadOnly Property Main As Global.App.MainForm
         Get
-            Return CType(Anchor.Value.Invoke(Function() Global.App.My.MyProject.Forms.MainForm), Global.App.MainForm)
+            Return OnUi(Function() Global.App.My.MyProject.Forms.MainForm)
         End Get
     End Property
 
@@ -93,7 +104,7 @@ Public Class Desk
 
     Public Shared ReadOnly Property Report As Global.App.ReportForm
         Get
-            Return CType(Anchor.Value.Invoke(Function() Global.App.My.MyProject.Forms.ReportForm), Global.App.ReportForm)
+            Return OnUi(Function() Global.App.My.MyProject.Forms.ReportForm)
         End Get
     End Property
 

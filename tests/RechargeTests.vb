@@ -74,13 +74,8 @@ Public Class RechargeTests
         Desk.Run(Sub() Desk.Main.ImprimirToolStripMenuItem.PerformClick(), DialogResult.Yes)
         Dim asked = Now.AddSeconds(-1)
         Desk.Recharge("TELCEL", "5587654321", "20")
-        Dim printed = Function() Directory.Exists(folder) AndAlso
-                          Directory.GetFiles(folder, "*.pdf").Any(Function(f) File.GetLastWriteTime(f) > asked)
-        Dim deadline = Now.AddSeconds(30)
-        Do Until printed() Or Now > deadline
-            Threading.Thread.Sleep(500)
-        Loop
-        Assert.True(printed())
+        Assert.True(Desk.WaitFor(Function() Directory.Exists(folder) AndAlso
+                                     Directory.GetFiles(folder, "*.pdf").Any(Function(f) File.GetLastWriteTime(f) > asked), 30))
     End Sub
 
     <Fact>

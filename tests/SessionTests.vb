@@ -62,11 +62,7 @@ Public Class SessionTests
         Desk.LogIn()
         Desk.Run(Sub() Desk.Main.UpdateIp.PerformClick(), DialogResult.Yes)
         Desk.SetField("timeSinceLastAction", 180L)
-        Dim deadline = Now.AddSeconds(10)
-        Do Until Desk.Records("solicitudes.txt").Last()(2) = Resource.TimeExc Or Now > deadline
-            Threading.Thread.Sleep(200)
-        Loop
-        Assert.Equal(Resource.TimeExc, Desk.Records("solicitudes.txt").Last()(2))
+        Assert.True(Desk.WaitFor(Function() Desk.Records("solicitudes.txt").Last()(2) = Resource.TimeExc, 10))
     End Sub
 
     <Fact>
