@@ -63,18 +63,23 @@ Module Server
             modes &= Tag(mode, String.Join("|", catalog.Where(Function(c) c(0) = mode).Select(Function(c) c(1))))
         Next
         For Each carrier In catalog
-            Dim products = carrier(3).Split(","c).Select(Function(p) p.Split(":"c))
+            Dim offered = Products(carrier)
             prefixes &= Tag(carrier(1), carrier(2))
-            amounts &= Tag(carrier(1), String.Join(",", products.Select(Function(p) p(0))))
-            codes &= Tag(carrier(1), String.Concat(products.Select(Function(p) Tag(p(0), p(1)))))
+            amounts &= Tag(carrier(1), String.Join(",", offered.Select(Function(p) p(0))))
+            codes &= Tag(carrier(1), String.Concat(offered.Select(Function(p) Tag(p(0), p(1)))))
         Next
         Return Tag("etiqueta", modes) & Tag("lada", prefixes) & Tag("montos", amounts) & Tag("codigos", codes)
+    End Function
+
+    ' A catalog row's products, each as {amount, product code}.
+    Function Products(carrier As String()) As IEnumerable(Of String())
+        Return carrier(3).Split(","c).Select(Function(p) p.Split(":"c))
     End Function
 
     ' action: "recarga <prefix> <number> <product code>"
     Function Recharge(user As String, parts As String(), form As Dictionary(Of String, String)) As String
         Dim product = Rows(dataFolder, "catalogo.txt").SelectMany(
-            Function(c) c(3).Split(","c).Select(Function(p) {c(1), c(2), p.Split(":"c)(0), p.Split(":"c)(1)})) _
+            Function(c) Products(c).Select(Function(p) {c(1), c(2), p(0), p(1)})) _
             .FirstOrDefault(Function(p) parts.Length = 4 AndAlso p(3) = parts(3))
         Dim refusal As String = Nothing
         If product Is Nothing Then
