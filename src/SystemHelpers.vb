@@ -74,7 +74,8 @@ Module SystemHelpers
         reportes = ExtractTaggedValue("etiqueta", RequestPayload)
         Dim operadoras As String
         operadoras = ExtractTaggedValue(type.ToString().ToLower(), reportes)
-        ' An empty list still splits into one blank entry.
+        ' A missing or empty list still splits into one blank entry.
+        If operadoras Is Nothing Then operadoras = ""
         Dim conty() As String = operadoras.Split("|"c)
         For i As Integer = 0 To conty.Length - 1
             MainForm.CarrierList.Items.Add(conty(i))

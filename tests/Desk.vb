@@ -68,10 +68,11 @@ Public Class Desk
         End Get
     End Property
 
-    ''' <summary>Closes the running program, if any, and starts it again with the settings saved so far.</summary>
+    ''' <summary>Closes the running program, if any, and starts it again with the settings saved so far and no server reply yet.</summary>
     Public Shared Sub Start(ParamArray answersInOrder As DialogResult())
         Run(Sub()
                 Global.App.My.MyProject.Forms.MainForm = Nothing
+                Global.App.SystemHelpers.RequestPayload = Nothing
                 Main.Show()
             End Sub, answersInOrder)
     End Sub

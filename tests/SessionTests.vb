@@ -80,6 +80,20 @@ Public Class SessionTests
     End Sub
 
     <Fact>
+    Public Sub SwitchingModeBeforeLogInLoadsThatModesCarriersAtLogIn()
+        Desk.ForgetSettings()
+        Desk.Start()
+        Dim main = Desk.Main
+        Desk.Run(Sub()
+                     main.OtrasToolStripMenuItem.PerformClick()
+                     main.TextBox1.Text = "tienda"
+                     main.TextBox2.Text = "tienda123"
+                     main.Button1.PerformClick()
+                 End Sub)
+        Assert.Equal({"Todos Los Paises", "MOVISTAR", "UNEFON", "PINES"}, main.CarrierList.Items.Cast(Of String)())
+    End Sub
+
+    <Fact>
     Public Sub LogOutReturnsToTheLoginLayout()
         Desk.LogIn()
         Dim main = Desk.Main
