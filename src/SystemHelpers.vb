@@ -25,6 +25,7 @@ Module SystemHelpers
         startMark = "<" & busca & ">"
 
         PosStartMark = InStr(Fulltext, startMark, CompareMethod.Binary)
+        If PosStartMark = 0 Then Exit Function
         LenStartMark = Len(startMark)
         ' With "x<a>hi</a>": start 2, length 3, text begins at 5; end tag at 7 gives length 2, so
         ' "hi".
@@ -55,6 +56,7 @@ Module SystemHelpers
             Dim myResponse As System.Net.WebResponse = myRequest.GetResponse
             Dim reader As New IO.StreamReader(myResponse.GetResponseStream)
             Dim respFromSvr As String = reader.ReadToEnd
+            myResponse.Close()
             Return respFromSvr
 
         Catch exception As System.Net.WebException
@@ -100,14 +102,15 @@ Module SystemHelpers
     Function GetHardwareId() As String
         Dim searcher As New ManagementObjectSearcher("Win32_NetworkAdapterConfiguration")
         Dim MacAddress As String
-        ' Only the first adapter configuration is read; with none, Nothing is returned.
+        ' The first adapter configuration with a MAC address is read; with none, the all-zero
+        ' address, and with no configuration at all, Nothing is returned.
         For Each mo As ManagementObject In searcher.Get()
             If (mo("MacAddress") Is Nothing) Then
                 MacAddress = "00:00:00:00:00:00"
             Else
                 MacAddress = Trim(mo("MacAddress").ToString())
+                Exit For
             End If
-            Exit For
         Next
         Return MacAddress
     End Function
