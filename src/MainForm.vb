@@ -163,6 +163,7 @@ Public Class MainForm
                 End If
                 Me.AcceptButton = Button1
                 TextBox2.Text = Nothing
+                localSolicitado = False
                 SaveSetting(My.Application.Info.AssemblyName, My.Resources.ssAppSettings, _
                         My.Resources.Pass, My.Resources.none)
                 Exit Sub
