@@ -7,6 +7,8 @@ Public Class ReportPrinter
         ' Print.
         Me._textToPrint = contenido
         Dim pd As New System.Drawing.Printing.PrintDocument()
+        ' An empty printer name leaves the default printer.
+        If impresora <> "" Then pd.PrinterSettings.PrinterName = impresora
         Using pd
             AddHandler pd.PrintPage, AddressOf Me.printPage
             pd.Print()
@@ -20,7 +22,10 @@ Public Class ReportPrinter
     Private Sub printPage(ByVal sender As Object, ByVal e As System.Drawing.Printing.PrintPageEventArgs)
         Dim printFont As System.Drawing.Font
         printFont = New System.Drawing.Font("NombreFuente", 9)
-        e.Graphics.DrawString(_textToPrint, New Font(printFont, FontStyle.Regular), System.Drawing.Brushes.Black, 50, 50)
+        Dim regularFont As New Font(printFont, FontStyle.Regular)
+        e.Graphics.DrawString(_textToPrint, regularFont, System.Drawing.Brushes.Black, 50, 50)
+        regularFont.Dispose()
+        printFont.Dispose()
     End Sub
 
 End Class
