@@ -81,11 +81,14 @@ Public Class Desk
     Public Shared Sub LogIn(user As String, password As String, ParamArray answersInOrder As DialogResult())
         ForgetSettings()
         Start()
-        Run(Sub()
-                Main.TextBox1.Text = user
-                Main.TextBox2.Text = password
-                Main.Button1.PerformClick()
-            End Sub, answersInOrder)
+        Run(Sub() TypeLogIn(user, password), answersInOrder)
+    End Sub
+
+    ''' <summary>Types the user and password and presses Ingresar; for a step that Run hands to the UI thread.</summary>
+    Public Shared Sub TypeLogIn(user As String, password As String)
+        Main.TextBox1.Text = user
+        Main.TextBox2.Text = password
+        Main.Button1.PerformClick()
     End Sub
 
     Public Shared Sub LogIn()

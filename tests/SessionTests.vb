@@ -22,11 +22,7 @@ Public Class SessionTests
                      main.Button1.PerformClick()
                  End Sub)
         Assert.Equal({Resource.LakingPassOrUser}, Desk.Texts)
-        Desk.Run(Sub()
-                     main.TextBox1.Text = "tienda"
-                     main.TextBox2.Text = "otra"
-                     main.Button1.PerformClick()
-                 End Sub)
+        Desk.Run(Sub() Desk.TypeLogIn("tienda", "otra"))
         Assert.Equal({Resource.ErrorPrefix & "Usuario o contraseña incorrectos."}, Desk.Texts)
         Assert.Equal("", main.TextBox2.Text)
         Assert.False(main.GroupBox2.Visible)
@@ -37,10 +33,8 @@ Public Class SessionTests
         Desk.ForgetSettings()
         Desk.Start()
         Desk.Run(Sub()
-                     Desk.Main.TextBox1.Text = "tienda"
-                     Desk.Main.TextBox2.Text = "tienda123"
                      Desk.Main.CheckBox1.Checked = True
-                     Desk.Main.Button1.PerformClick()
+                     Desk.TypeLogIn("tienda", "tienda123")
                  End Sub)
         Desk.Start()
         Assert.True(Desk.Main.GroupBox2.Visible)
@@ -86,9 +80,7 @@ Public Class SessionTests
         Dim main = Desk.Main
         Desk.Run(Sub()
                      main.OtrasToolStripMenuItem.PerformClick()
-                     main.TextBox1.Text = "tienda"
-                     main.TextBox2.Text = "tienda123"
-                     main.Button1.PerformClick()
+                     Desk.TypeLogIn("tienda", "tienda123")
                  End Sub)
         Assert.Equal({"Todos Los Paises", "MOVISTAR", "UNEFON", "PINES"}, main.CarrierList.Items.Cast(Of String)())
     End Sub
