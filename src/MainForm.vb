@@ -3,7 +3,7 @@ Public Class MainForm
     Private isUpdated As Boolean
     '
     Public Const Iterations As Int32 = 300
-    Public _mode As Object
+    Public _mode As String
     Public Const MinVersion As Double = 5.93
     Public Const ReleaseDate As String = "13/05/16"
 
@@ -54,7 +54,7 @@ Public Class MainForm
 
     Private Sub Form1New(sender As Object, e As EventArgs) Handles MyBase.Load
         ' Set title
-        Me.Text = My.Resources.VersionName + _mode.ToString.ToUpper
+        Me.Text = My.Resources.VersionName + _mode.ToUpper
 
         ' Populate checkbox
         CheckBox1.Checked = GetSetting(My.Application.Info.AssemblyName, My.Resources.ssAppSettings, _
@@ -153,7 +153,7 @@ Public Class MainForm
             Dim request As String = getSaldo(My.Resources.checkSaldo)
             ' The post blocks until it returns. The Refresh above is what makes the Cancelling
             ' caption visible in the meantime.
-            numStatus = CStr(SystemHelpers.PostRequest(serverUrl, request, 300))
+            numStatus = SystemHelpers.PostRequest(serverUrl, request, 300)
 
             ' Check if access is ok
             If SystemHelpers.ExtractTaggedValue(My.Resources.StatusKey, numStatus) = My.Resources.ErrorStatus Or numStatus.Length = 0 Then
@@ -173,12 +173,12 @@ Public Class MainForm
             ' "12.5x" gives 12.5, and a missing or non-numeric tag gives 0, which shows no
             ' warning.
             montoApagar = Val(SystemHelpers.ExtractTaggedValue(My.Resources.BalanceKey, numStatus))
-            extUrl = CStr(SystemHelpers.ExtractTaggedValue(My.Resources.PayUrlKey, numStatus))
+            extUrl = SystemHelpers.ExtractTaggedValue(My.Resources.PayUrlKey, numStatus)
             ' Button2_Click and CarrierList_SelectedIndexChanged read their product codes,
             ' prefixes and amounts from this payload. It therefore has to be set by a successful
             ' login before any carrier is chosen.
-            SystemHelpers.RequestPayload = CStr(SystemHelpers.ExtractTaggedValue(My.Resources.PayloadKey, numStatus))
-            SystemHelpers.LoadServerItems(CStr(_mode))
+            SystemHelpers.RequestPayload = SystemHelpers.ExtractTaggedValue(My.Resources.PayloadKey, numStatus)
+            SystemHelpers.LoadServerItems(_mode)
 
             ' Validate payment warning
             If montoApagar > 5.93 Then
@@ -203,7 +203,7 @@ Public Class MainForm
             Button1.Text = cancelButton
 
             ' Show last charged number
-            Me.setNumeroJN(CStr(SystemHelpers.ExtractTaggedValue(My.Resources.LastNumberKey, numStatus)))
+            Me.setNumeroJN(SystemHelpers.ExtractTaggedValue(My.Resources.LastNumberKey, numStatus))
 
             ' Save username to settings
             SaveSetting(My.Application.Info.AssemblyName, My.Resources.ssAppSettings, _
@@ -212,7 +212,7 @@ Public Class MainForm
             ' Save pass if remember me is activated
             If Not localSolicitado And CheckBox1.Checked Then
                 SaveSetting(My.Application.Info.AssemblyName, My.Resources.ssAppSettings, _
-                    My.Resources.Pass, CStr(SystemHelpers.ComputeMd5Hash(TextBox2.Text)))
+                    My.Resources.Pass, SystemHelpers.ComputeMd5Hash(TextBox2.Text))
             End If
 
             ' Logged in
@@ -363,36 +363,36 @@ Public Class MainForm
         Dim printer As ReportPrinter
 
         ' Confirm transaction
-        If MsgBox(My.Resources.confirmString & CarrierList.SelectedItem.ToString & My.Resources.space & Num1.Text.ToString _
+        If MsgBox(My.Resources.confirmString & CarrierList.SelectedItem.ToString & My.Resources.space & Num1.Text _
                   & My.Resources.confirmQty & QtyList.SelectedItem.ToString & My.Resources.confirmString2, _
                   MsgBoxStyle.YesNo Or MsgBoxStyle.Information) = MsgBoxResult.Yes Then
             Button2.Text = verificando
             Me.Refresh()
 
             ' Get product code for carrier and qty
-            productCode = CStr(SystemHelpers.ExtractTaggedValue(My.Resources.ProductCodes, SystemHelpers.RequestPayload))
+            productCode = SystemHelpers.ExtractTaggedValue(My.Resources.ProductCodes, SystemHelpers.RequestPayload)
             ' This is a nested lookup: the ProductCodes section, then the carrier's name, then the
             ' selected amount text. Each key must match the payload exactly.
-            productCode = CStr(SystemHelpers.ExtractTaggedValue(CarrierList.SelectedItem.ToString, productCode))
-            productCode = CStr(SystemHelpers.ExtractTaggedValue(QtyList.SelectedItem.ToString, productCode))
+            productCode = SystemHelpers.ExtractTaggedValue(CarrierList.SelectedItem.ToString, productCode)
+            productCode = SystemHelpers.ExtractTaggedValue(QtyList.SelectedItem.ToString, productCode)
 
             ' Get lada for carrier
-            carrier = CStr(SystemHelpers.ExtractTaggedValue(My.Resources.Lada, SystemHelpers.RequestPayload))
-            carrier = CStr(SystemHelpers.ExtractTaggedValue(CarrierList.SelectedItem.ToString, carrier))
+            carrier = SystemHelpers.ExtractTaggedValue(My.Resources.Lada, SystemHelpers.RequestPayload)
+            carrier = SystemHelpers.ExtractTaggedValue(CarrierList.SelectedItem.ToString, carrier)
 
             ' The request parts are joined with spaces in this order: AddMoney, carrier prefix,
             ' number, product code.
             request = Me.getSaldo(My.Resources.AddMoney & carrier & My.Resources.space & Num1.Text & My.Resources.space & productCode)
-            numStatus = CStr(SystemHelpers.PostRequest(serverUrl, request, 300))
-            status = CStr(SystemHelpers.ExtractTaggedValue(My.Resources.ResultKey, numStatus))
+            numStatus = SystemHelpers.PostRequest(serverUrl, request, 300)
+            status = SystemHelpers.ExtractTaggedValue(My.Resources.ResultKey, numStatus)
 
             ' Only OKStat counts as success. Any other non-empty reply shows its message, and an
             ' empty reply shows nothing.
             If status = My.Resources.OKStat Then
-                ticket = CStr(My.Resources.RechargeDone & Num1.Text & My.Resources.NewLine & My.Resources.CarrierLabel _
+                ticket = My.Resources.RechargeDone & Num1.Text & My.Resources.NewLine & My.Resources.CarrierLabel _
                     & CarrierList.SelectedItem.ToString & My.Resources.NewLine & My.Resources.QtyLabel & QtyList.Text _
                     & My.Resources.NewLine & My.Resources.FolioLabel & SystemHelpers.ExtractTaggedValue(My.Resources.FolioKey, numStatus) _
-                    & My.Resources.NewLine & My.Resources.DateLabel & Now.Date)
+                    & My.Resources.NewLine & My.Resources.DateLabel & Now.Date
                 MsgBox(ticket, MsgBoxStyle.Information)
 
                 ' Print ticket if enabled
@@ -405,7 +405,7 @@ Public Class MainForm
             End If
 
             ' Show last charged number
-            Me.setNumeroJN(CStr(SystemHelpers.ExtractTaggedValue(My.Resources.LastNumberKey, numStatus)))
+            Me.setNumeroJN(SystemHelpers.ExtractTaggedValue(My.Resources.LastNumberKey, numStatus))
 
             ' Inputs are cleared after any confirmed attempt, successful or not. Declining the
             ' confirmation keeps them.
@@ -459,8 +459,8 @@ Public Class MainForm
 
         ' The carrier's amounts are a comma-separated list, e.g. "20,50,100" gives three items. A
         ' missing entry splits into one empty item.
-        Dim valOrig As String = CStr(SystemHelpers.ExtractTaggedValue(My.Resources.Qty, SystemHelpers.RequestPayload))
-        Dim valCarrier As String = CStr(SystemHelpers.ExtractTaggedValue(CarrierList.SelectedItem.ToString, valOrig))
+        Dim valOrig As String = SystemHelpers.ExtractTaggedValue(My.Resources.Qty, SystemHelpers.RequestPayload)
+        Dim valCarrier As String = SystemHelpers.ExtractTaggedValue(CarrierList.SelectedItem.ToString, valOrig)
 
         Dim valoMionco As String = valCarrier
         Dim indice As Integer
@@ -607,7 +607,7 @@ Public Class MainForm
             Dim userHash As String
             userHash = getSaldo(My.Resources.TimeExc)
             Dim extReca As String
-            extReca = CStr(SystemHelpers.PostRequest(serverUrl, userHash, 120))
+            extReca = SystemHelpers.PostRequest(serverUrl, userHash, 120)
         End If
 
         ' Reset timer
@@ -628,7 +628,7 @@ Public Class MainForm
         End If
     End Sub
 
-    Public Function ShowReport(dateInput As Date) As Object
+    Public Sub ShowReport(dateInput As Date)
         ReportForm.Visible = False
         ReportForm.Refresh()
 
@@ -637,16 +637,14 @@ Public Class MainForm
 
         ' Get info for the date
         Dim todayInf As String = getSaldo(My.Resources.DOneAllData & dateInput)
-        Dim sameDate As String = CStr(SystemHelpers.PostRequest(serverUrl, todayInf, 300))
-        sameDate = CStr(SystemHelpers.ExtractTaggedValue(My.Resources.MessageKey, sameDate))
+        Dim sameDate As String = SystemHelpers.PostRequest(serverUrl, todayInf, 300)
+        sameDate = SystemHelpers.ExtractTaggedValue(My.Resources.MessageKey, sameDate)
 
         ' Show form
         ReportForm.OutputTextBox.Text = sameDate
         ' The report window is shown modeless and owned by this form, with the server message as its text.
         ReportForm.Show(Me)
-
-        Return Nothing
-    End Function
+    End Sub
 
     ' Toggle number confirmation
     Private Sub NoSolicitarConfirmaciónDeNúmeroToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles NoSolicitarConfirmaciónDeNúmeroToolStripMenuItem.Click
@@ -681,7 +679,7 @@ Public Class MainForm
         _mode = My.Resources.telcel
         ' Switching mode reloads the server items for the new mode. The selection itself is kept
         ' in _mode, which is also sent with every request.
-        SystemHelpers.LoadServerItems(CStr(_mode))
+        SystemHelpers.LoadServerItems(_mode)
         CarrierList.Enabled = True
         CambiarCompañíaToolStripMenuItem.Checked = True
         OtrasToolStripMenuItem.Checked = False
@@ -690,7 +688,7 @@ Public Class MainForm
     ' Switch to other carriers mode
     Private Sub AllOKItem(sender As Object, e As EventArgs) Handles OtrasToolStripMenuItem.Click
         _mode = My.Resources.saldotodo
-        SystemHelpers.LoadServerItems(CStr(_mode))
+        SystemHelpers.LoadServerItems(_mode)
         CarrierList.Enabled = True
         CambiarCompañíaToolStripMenuItem.Checked = False
         OtrasToolStripMenuItem.Checked = True

@@ -9,9 +9,9 @@ Module SystemHelpers
 
     ''' <summary>
     ''' Returns the text between the first "&lt;busca&gt;" and the first "&lt;/busca&gt;", matched
-    ''' case-sensitively; for "x&lt;a&gt;hi&lt;/a&gt;" and "a": 5 + 3 - 1... see below.
+    ''' case-sensitively; for "x&lt;a&gt;hi&lt;/a&gt;" and "a" it gives "hi".
     ''' </summary>
-    Public Function ExtractTaggedValue(ByVal busca As String, ByVal Fulltext As String)
+    Public Function ExtractTaggedValue(ByVal busca As String, ByVal Fulltext As String) As String
         ' When the end tag is absent the length goes negative, Mid raises, and the error is
         ' skipped, leaving Nothing.
         On Error Resume Next
@@ -35,7 +35,7 @@ Module SystemHelpers
         ExtractTaggedValue = Mid(Fulltext, PosEndMark, Strlen)
     End Function
 
-    Function PostRequest(ByVal url As String, ByVal data As String, ByVal timeout As Integer)
+    Function PostRequest(ByVal url As String, ByVal data As String, ByVal timeout As Integer) As String
 
         Dim myRequest As System.Net.WebRequest = System.Net.WebRequest.Create(url)
         Dim postByte() As Byte = Encoding.UTF8.GetBytes(data)
@@ -68,14 +68,14 @@ Module SystemHelpers
     ''' <summary>
     ''' RequestPayload must already hold the server reply; the tag name is lowercased before lookup.
     ''' </summary>
-    Function LoadServerItems(ByVal type As String)
+    Sub LoadServerItems(ByVal type As String)
 
         MainForm.CarrierList.Items.Clear()
         MainForm.CarrierList.Items.Add("Todos Los Paises")
         Dim reportes As String
         reportes = ExtractTaggedValue("etiqueta", RequestPayload)
         Dim operadoras As String
-        operadoras = ExtractTaggedValue(type.ToString().ToLower(), reportes)
+        operadoras = ExtractTaggedValue(type.ToLower(), reportes)
         ' A missing or empty list still splits into one blank entry.
         If operadoras Is Nothing Then operadoras = ""
         Dim conty() As String = operadoras.Split("|"c)
@@ -84,13 +84,13 @@ Module SystemHelpers
         Next i
         MainForm.CarrierList.SelectedIndex = 0
 
-    End Function
+    End Sub
 
 
     ''' <summary>
     ''' Reads only the first processor; with none, the result is Nothing.
     ''' </summary>
-    Function GetFirstWmiValue()
+    Function GetFirstWmiValue() As String
         Dim query As New SelectQuery("Win32_Processor")
         Dim searcher As New ManagementObjectSearcher(query)
         Dim unaMaquina As ManagementObject
@@ -118,7 +118,7 @@ Module SystemHelpers
     ''' <summary>
     ''' Gives 32 lowercase hex characters from the UTF-8 bytes; byte 10 becomes "0a".
     ''' </summary>
-    Public Function ComputeMd5Hash(ByVal input As String) As Object
+    Public Function ComputeMd5Hash(ByVal input As String) As String
         Dim md5Hash As MD5CryptoServiceProvider = New MD5CryptoServiceProvider()
         ' Convert the input string to a byte array and compute the hash.
         Dim data As Byte() = md5Hash.ComputeHash(Encoding.UTF8.GetBytes(input))
