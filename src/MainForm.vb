@@ -1,14 +1,14 @@
 Public Class MainForm
     ' Logged in state
-    Private isUpdated As Boolean
+    Private isLoggedIn As Boolean
     '
-    Public Const Iterations As Int32 = 300
+    Public Const RequestTimeout As Int32 = 300
     Public _mode As String
     Public Const MinVersion As Double = 5.93
     Public Const ReleaseDate As String = "13/05/16"
 
     ' Allow closing without confirmation
-    Private LocalAllowed As Boolean
+    Private closeWithoutAsking As Boolean
 
     ' Current credentials
     Private currentUser As String
@@ -18,14 +18,14 @@ Public Class MainForm
     Private serverUrl As String
 
     ' Texts for the request button
-    Private DatosReset As String
+    Private solicitar As String
     Private verificando As String
     Private confirmando As String
 
     ' Time-out settings
     Const TIME_LIMIT = 180
     Dim timeSinceLastAction As Long
-    Private localSolicitado As Boolean
+    Private automaticLogin As Boolean
 
     ' Form initializer
     Public Sub New()
@@ -34,7 +34,7 @@ Public Class MainForm
         ' Save values on load
         _mode = My.Resources.telcel
         serverUrl = My.Resources.ServerUrl
-        DatosReset = My.Resources.DataUpdateDone
+        solicitar = My.Resources.DataUpdateDone
         verificando = My.Resources.Verifying
         confirmando = My.Resources.UpdateDone2
         timeSinceLastAction = 0
@@ -79,7 +79,7 @@ Public Class MainForm
         Button1.Text = My.Resources.Enter
 
         ' Button2 is the submit button. Put its original text here
-        Button2.Text = DatosReset
+        Button2.Text = solicitar
 
         RefreshLayout()
 
@@ -103,9 +103,9 @@ Public Class MainForm
                         My.Resources.Pass, My.Resources.none)
 
             If TextBox1.Text.Length > 0 And TextBox2.Text.Length > 0 Then
-                localSolicitado = True
-                ' PerformClick runs Button1_Click synchronously. localSolicitado marks this as an
-                ' automatic login, so getSaldo adds NoRec and Button1_Click does not save the
+                automaticLogin = True
+                ' PerformClick runs Button1_Click synchronously. automaticLogin marks this as an
+                ' automatic login, so buildRequest adds NoRec and Button1_Click does not save the
                 ' password again.
                 Button1.PerformClick()
             End If
@@ -150,10 +150,10 @@ Public Class MainForm
             Me.Refresh()
 
             Dim montoApagar As Double
-            Dim request As String = getSaldo(My.Resources.checkSaldo)
+            Dim request As String = buildRequest(My.Resources.checkSaldo)
             ' The post blocks until it returns. The Refresh above is what makes the Cancelling
             ' caption visible in the meantime.
-            numStatus = SystemHelpers.PostRequest(serverUrl, request, 300)
+            numStatus = SystemHelpers.PostRequest(serverUrl, request, RequestTimeout)
 
             ' Check if access is ok
             If SystemHelpers.ExtractTaggedValue(My.Resources.StatusKey, numStatus) = My.Resources.ErrorStatus Or numStatus.Length = 0 Then
@@ -163,7 +163,7 @@ Public Class MainForm
                 End If
                 Me.AcceptButton = Button1
                 TextBox2.Text = Nothing
-                localSolicitado = False
+                automaticLogin = False
                 SaveSetting(My.Application.Info.AssemblyName, My.Resources.ssAppSettings, _
                         My.Resources.Pass, My.Resources.none)
                 Exit Sub
@@ -192,7 +192,7 @@ Public Class MainForm
                     OpenWebPage(extUrl)
                 Else
                     ' Set before Close so FormClosing skips its confirmation prompt.
-                    Me.LocalAllowed = True
+                    Me.closeWithoutAsking = True
                     ' Payment cancelled. Close
                     Me.Close()
                 End If
@@ -203,28 +203,28 @@ Public Class MainForm
             Button1.Text = cancelButton
 
             ' Show last charged number
-            Me.setNumeroJN(SystemHelpers.ExtractTaggedValue(My.Resources.LastNumberKey, numStatus))
+            Me.setLastNumber(SystemHelpers.ExtractTaggedValue(My.Resources.LastNumberKey, numStatus))
 
             ' Save username to settings
             SaveSetting(My.Application.Info.AssemblyName, My.Resources.ssAppSettings, _
                     My.Resources.User, TextBox1.Text)
 
             ' Save pass if remember me is activated
-            If Not localSolicitado And CheckBox1.Checked Then
+            If Not automaticLogin And CheckBox1.Checked Then
                 SaveSetting(My.Application.Info.AssemblyName, My.Resources.ssAppSettings, _
                     My.Resources.Pass, SystemHelpers.ComputeMd5Hash(TextBox2.Text))
             End If
 
             ' Logged in
-            isUpdated = True
+            isLoggedIn = True
 
             Button1.Text = cancelButton
             Me.AcceptButton = Button2
         Else
             ' Reset password and username on logout
             CheckBox1.Checked = False
-            localSolicitado = False
-            isUpdated = False
+            automaticLogin = False
+            isLoggedIn = False
 
             ' Return to original state
             clearEverything()
@@ -247,7 +247,7 @@ Public Class MainForm
         End If
 
         ' Choose control to focus on according to app mode
-        If isUpdated Then
+        If isLoggedIn Then
             If _mode = My.Resources.telcel Then
                 Me.Num1.Focus()
             ElseIf _mode = My.Resources.saldotodo Then
@@ -260,7 +260,7 @@ Public Class MainForm
 
     ' Show or hide controls according to session state
     Public Sub RefreshLayout()
-        UserPassContainer.Visible = Not isUpdated
+        UserPassContainer.Visible = Not isLoggedIn
         If Not UserPassContainer.Visible Then
             ' With the designer sizes this is CInt(173 / 2 - 42) = CInt(44.5) = 44, since CInt
             ' rounds halves to even.
@@ -269,18 +269,18 @@ Public Class MainForm
             Button1.Top = UserPassContainer.Top + UserPassContainer.Height + 5
         End If
 
-        Button3.Visible = isUpdated
+        Button3.Visible = isLoggedIn
         Button3.Width = Button1.Width
         Button3.Height = Button1.Height
         ' CInt(173 / 2) = CInt(86.5) = 86, so Button3 starts where Button1 (44 + 42) ends.
         Button3.Top = CInt(GroupBox1.Height / 2)
         Button3.Left = Button1.Left
 
-        GroupBox2.Visible = isUpdated
+        GroupBox2.Visible = isLoggedIn
 
         Dim borderWidth As Integer = SystemInformation.FrameBorderSize.Width
         Dim captionHeight As Integer = SystemInformation.CaptionHeight + borderWidth
-        If isUpdated Then
+        If isLoggedIn Then
             ' The window height is fitted to the lowest visible group plus caption, border and a
             ' 20 pixel margin.
             Me.Height = GroupBox2.Top + GroupBox2.Height + captionHeight + 20
@@ -382,8 +382,8 @@ Public Class MainForm
 
             ' The request parts are joined with spaces in this order: AddMoney, carrier prefix,
             ' number, product code.
-            request = Me.getSaldo(My.Resources.AddMoney & carrier & My.Resources.space & Num1.Text & My.Resources.space & productCode)
-            numStatus = SystemHelpers.PostRequest(serverUrl, request, 300)
+            request = Me.buildRequest(My.Resources.AddMoney & carrier & My.Resources.space & Num1.Text & My.Resources.space & productCode)
+            numStatus = SystemHelpers.PostRequest(serverUrl, request, RequestTimeout)
             status = SystemHelpers.ExtractTaggedValue(My.Resources.ResultKey, numStatus)
 
             ' Only OKStat counts as success. Any other non-empty reply shows its message, and an
@@ -405,14 +405,14 @@ Public Class MainForm
             End If
 
             ' Show last charged number
-            Me.setNumeroJN(SystemHelpers.ExtractTaggedValue(My.Resources.LastNumberKey, numStatus))
+            Me.setLastNumber(SystemHelpers.ExtractTaggedValue(My.Resources.LastNumberKey, numStatus))
 
             ' Inputs are cleared after any confirmed attempt, successful or not. Declining the
             ' confirmation keeps them.
             clearEverything()
         End If
 
-        Button2.Text = DatosReset
+        Button2.Text = solicitar
     End Sub
 
     Private Sub clearEverything()
@@ -512,7 +512,7 @@ Public Class MainForm
         MsgBox(test, MsgBoxStyle.Information)
     End Sub
 
-    Private Sub setNumeroJN(numberTag As String)
+    Private Sub setLastNumber(numberTag As String)
         ' Set number
         GroupBox2.Text = My.Resources.LastCharged + numberTag
     End Sub
@@ -559,7 +559,7 @@ Public Class MainForm
 
     Private Sub VerReporteToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles VerReporteToolStripMenuItem.Click
         ' Show report
-        If isUpdated = True Then
+        If isLoggedIn Then
             Me.ShowReport(Now.Date)
         Else
             MsgBox(My.Resources.UnassignedOperator, MsgBoxStyle.Critical)
@@ -567,28 +567,28 @@ Public Class MainForm
     End Sub
 
     ' Build request for the server
-    Private Function getSaldo(monto As String) As String
+    Private Function buildRequest(action As String) As String
         ' Get device identifier
-        Dim sc As String
-        ' If reading the hardware id throws, sc stays Nothing and the request is still built with
-        ' an empty id.
+        Dim deviceId As String
+        ' If reading the hardware id throws, deviceId stays Nothing and the request is still built
+        ' with an empty id.
         On Error Resume Next
-        sc = SystemHelpers.GetHardwareId()
+        deviceId = SystemHelpers.GetHardwareId()
         On Error GoTo 0
 
         ' Mark requests of an automatic login
         Dim norec As String
         ' norec stays Nothing unless this is an automatic login. Concatenating Nothing adds no
         ' text.
-        If localSolicitado Then
+        If automaticLogin Then
             norec = My.Resources.NoRec
         End If
 
         ' Every request repeats the username and password fields and includes the hardware id
         ' twice.
-        Return My.Resources.ActualBalance & monto & My.Resources.CompanyIs & TextBox1.Text & My.Resources.Num2 & Me.TextBox2.Text _
-            & My.Resources.Param0 & norec & My.Resources.AllowedBand & MinVersion & My.Resources.Param04 & sc _
-            & My.Resources.Equipment & _mode & My.Resources.Param05 & My.Resources.Param06 & sc & My.Resources.Param07
+        Return My.Resources.ActualBalance & action & My.Resources.CompanyIs & TextBox1.Text & My.Resources.Num2 & Me.TextBox2.Text _
+            & My.Resources.Param0 & norec & My.Resources.AllowedBand & MinVersion & My.Resources.Param04 & deviceId _
+            & My.Resources.Equipment & _mode & My.Resources.Param05 & My.Resources.Param06 & deviceId & My.Resources.Param07
     End Function
 
     Private Sub intentos(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
@@ -599,13 +599,13 @@ Public Class MainForm
         timeSinceLastAction += 1
 
         ' Conditions to check on time
-        If UpdateIp.Checked And isUpdated And timeSinceLastAction > TIME_LIMIT Then
+        If UpdateIp.Checked And isLoggedIn And timeSinceLastAction > TIME_LIMIT Then
             ' Reset time since last action
             timeSinceLastAction = 0
 
             ' Send ping timeout
             Dim userHash As String
-            userHash = getSaldo(My.Resources.TimeExc)
+            userHash = buildRequest(My.Resources.TimeExc)
             Dim extReca As String
             extReca = SystemHelpers.PostRequest(serverUrl, userHash, 120)
         End If
@@ -615,12 +615,12 @@ Public Class MainForm
     End Sub
 
     ''' <summary>
-    ''' Runs for every close, including the menu item and Button3. LocalAllowed skips the prompt;
-    ''' otherwise answering No cancels the close.
+    ''' Runs for every close, including the menu item and Button3. closeWithoutAsking skips the
+    ''' prompt; otherwise answering No cancels the close.
     ''' </summary>
     Private Sub FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
         'Ask To close
-        If LocalAllowed Then
+        If closeWithoutAsking Then
         Else
             If MsgBox(My.Resources.ClosingApp, MsgBoxStyle.Critical Or MsgBoxStyle.YesNo) = MsgBoxResult.No Then
                 e.Cancel = True
@@ -636,8 +636,8 @@ Public Class MainForm
         dateInput = CDate(My.Resources.space + Format(dateInput, My.Resources.dateFormat))
 
         ' Get info for the date
-        Dim todayInf As String = getSaldo(My.Resources.DOneAllData & dateInput)
-        Dim sameDate As String = SystemHelpers.PostRequest(serverUrl, todayInf, 300)
+        Dim todayInf As String = buildRequest(My.Resources.DOneAllData & dateInput)
+        Dim sameDate As String = SystemHelpers.PostRequest(serverUrl, todayInf, RequestTimeout)
         sameDate = SystemHelpers.ExtractTaggedValue(My.Resources.MessageKey, sameDate)
 
         ' Show form
