@@ -52,7 +52,7 @@ Public Class MainForm
         timeSinceLastAction = 0
     End Sub
 
-    Private Sub Form1New(sender As Object, e As EventArgs) Handles MyBase.Load
+    Private Sub MainForm_Load(sender As Object, e As EventArgs) Handles MyBase.Load
         ' Set title
         Me.Text = My.Resources.VersionName + _mode.ToUpper
 
@@ -434,7 +434,7 @@ Public Class MainForm
         End If
     End Sub
 
-    Private Sub KeyPressEventHandler(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles CarrierList.KeyPress
+    Private Sub CarrierList_KeyPress(sender As Object, e As System.Windows.Forms.KeyPressEventArgs) Handles CarrierList.KeyPress
         ' Keep items upper case
         e.KeyChar = e.KeyChar.ToString.ToUpper
 
@@ -479,7 +479,7 @@ Public Class MainForm
     End Sub
 
     ' Move on when the number is complete
-    Private Sub checkNum1SameasNum2(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Num1.TextChanged
+    Private Sub Num1_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Num1.TextChanged
         ' Length 10 is the MaxLength, so the number is complete. Num2 is cleared first so an old
         ' confirmation cannot match by accident.
         If Num1.Text.Length = 10 Then
@@ -495,7 +495,7 @@ Public Class MainForm
     End Sub
 
     ' Keep confirm on sync with number 1
-    Private Sub checkNum2SameasNum1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Num2.TextChanged
+    Private Sub Num2_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Num2.TextChanged
         ' Focus advances only once the confirmation is complete and identical to Num1.
         If Num1.Text = Num2.Text And Num2.Text.Length = 10 Then
             If QtyList.Enabled Then
@@ -591,7 +591,7 @@ Public Class MainForm
             & My.Resources.Equipment & _mode & My.Resources.Param05 & My.Resources.Param06 & deviceId & My.Resources.Param07
     End Function
 
-    Private Sub intentos(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
+    Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
         ' Stop timer
         Timer1.Enabled = False
 
@@ -618,10 +618,9 @@ Public Class MainForm
     ''' Runs for every close, including the menu item and Button3. closeWithoutAsking skips the
     ''' prompt; otherwise answering No cancels the close.
     ''' </summary>
-    Private Sub FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
+    Private Sub MainForm_FormClosing(sender As Object, e As FormClosingEventArgs) Handles MyBase.FormClosing
         'Ask To close
-        If closeWithoutAsking Then
-        Else
+        If Not closeWithoutAsking Then
             If MsgBox(My.Resources.ClosingApp, MsgBoxStyle.Critical Or MsgBoxStyle.YesNo) = MsgBoxResult.No Then
                 e.Cancel = True
             End If
@@ -658,7 +657,7 @@ Public Class MainForm
     End Sub
 
     ' Show device identifier with inputbox
-    Private Sub ShowIPtoolStripMenuItem_Click(sender As Object, e As EventArgs) Handles VerIdentificadorDeEquipoToolStripMenuItem.Click
+    Private Sub VerIdentificadorDeEquipoToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles VerIdentificadorDeEquipoToolStripMenuItem.Click
         InputBox(My.Resources.DeviceInfo, My.Resources.none, SystemHelpers.GetHardwareId())
     End Sub
 
@@ -675,7 +674,7 @@ Public Class MainForm
     End Sub
 
     ' Switch to default mode
-    Private Sub AuthOK(sender As Object, e As EventArgs) Handles CambiarCompañíaToolStripMenuItem.Click
+    Private Sub CambiarCompañíaToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles CambiarCompañíaToolStripMenuItem.Click
         _mode = My.Resources.telcel
         ' Switching mode reloads the server items for the new mode. The selection itself is kept
         ' in _mode, which is also sent with every request.
@@ -686,7 +685,7 @@ Public Class MainForm
     End Sub
 
     ' Switch to other carriers mode
-    Private Sub AllOKItem(sender As Object, e As EventArgs) Handles OtrasToolStripMenuItem.Click
+    Private Sub OtrasToolStripMenuItem_Click(sender As Object, e As EventArgs) Handles OtrasToolStripMenuItem.Click
         _mode = My.Resources.saldotodo
         SystemHelpers.LoadServerItems(_mode)
         CarrierList.Enabled = True
@@ -695,7 +694,7 @@ Public Class MainForm
     End Sub
 
     ' Save setting on changed value
-    Private Sub LocalchangeLocals(sender As Object, e As EventArgs) Handles CheckBox1.CheckedChanged
+    Private Sub CheckBox1_CheckedChanged(sender As Object, e As EventArgs) Handles CheckBox1.CheckedChanged
         ' The state is stored as "True" or "False". Form load converts it back when assigning
         ' Checked, so CheckDefault must also convert to Boolean.
         SaveSetting(My.Application.Info.AssemblyName, My.Resources.ssAppSettings, _
