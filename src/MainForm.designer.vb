@@ -41,12 +41,12 @@ Partial Class MainForm
         Me.Num1 = New System.Windows.Forms.TextBox()
         Me.QtyList = New System.Windows.Forms.ComboBox()
         Me.MenuStrip1 = New System.Windows.Forms.MenuStrip()
-        Me.SweewrToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
+        Me.SolicitarToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.VerReporteToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ImprimirToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.NoSolicitarConfirmaciónDeNúmeroToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.VerIdentificadorDeEquipoToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
-        Me.UpdateIp = New System.Windows.Forms.ToolStripMenuItem()
+        Me.ReportarNumerosToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.ToolStripSeparator1 = New System.Windows.Forms.ToolStripSeparator()
         Me.CambiarCompañíaToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
         Me.OtrasToolStripMenuItem = New System.Windows.Forms.ToolStripMenuItem()
@@ -246,7 +246,7 @@ Partial Class MainForm
         '
         'MenuStrip1
         '
-        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.SweewrToolStripMenuItem, Me.AyudaToolStripMenuItem})
+        Me.MenuStrip1.Items.AddRange(New System.Windows.Forms.ToolStripItem() {Me.SolicitarToolStripMenuItem, Me.AyudaToolStripMenuItem})
         Me.MenuStrip1.Location = New System.Drawing.Point(0, 0)
         Me.MenuStrip1.Name = "MenuStrip1"
         Me.MenuStrip1.Padding = New System.Windows.Forms.Padding(5, 2, 0, 2)
@@ -254,13 +254,13 @@ Partial Class MainForm
         Me.MenuStrip1.TabIndex = 0
         Me.MenuStrip1.Text = "MenuStrip1"
         '
-        'SweewrToolStripMenuItem
+        'SolicitarToolStripMenuItem
         '
-        Me.SweewrToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.VerReporteToolStripMenuItem, Me.ImprimirToolStripMenuItem, Me.NoSolicitarConfirmaciónDeNúmeroToolStripMenuItem, Me.VerIdentificadorDeEquipoToolStripMenuItem, Me.UpdateIp, Me.ToolStripSeparator1, Me.CambiarCompañíaToolStripMenuItem, Me.OtrasToolStripMenuItem, Me.ToolStripSeparator2, Me.SalirToolStripMenuItem})
-        Me.SweewrToolStripMenuItem.Name = "SweewrToolStripMenuItem"
-        Me.SweewrToolStripMenuItem.ShortcutKeys = CType((System.Windows.Forms.Keys.Alt Or System.Windows.Forms.Keys.O), System.Windows.Forms.Keys)
-        Me.SweewrToolStripMenuItem.Size = New System.Drawing.Size(84, 22)
-        Me.SweewrToolStripMenuItem.Text = "Solicitar"
+        Me.SolicitarToolStripMenuItem.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.VerReporteToolStripMenuItem, Me.ImprimirToolStripMenuItem, Me.NoSolicitarConfirmaciónDeNúmeroToolStripMenuItem, Me.VerIdentificadorDeEquipoToolStripMenuItem, Me.ReportarNumerosToolStripMenuItem, Me.ToolStripSeparator1, Me.CambiarCompañíaToolStripMenuItem, Me.OtrasToolStripMenuItem, Me.ToolStripSeparator2, Me.SalirToolStripMenuItem})
+        Me.SolicitarToolStripMenuItem.Name = "SolicitarToolStripMenuItem"
+        Me.SolicitarToolStripMenuItem.ShortcutKeys = CType((System.Windows.Forms.Keys.Alt Or System.Windows.Forms.Keys.O), System.Windows.Forms.Keys)
+        Me.SolicitarToolStripMenuItem.Size = New System.Drawing.Size(84, 22)
+        Me.SolicitarToolStripMenuItem.Text = "Solicitar"
         '
         'VerReporteToolStripMenuItem
         '
@@ -290,11 +290,11 @@ Partial Class MainForm
         Me.VerIdentificadorDeEquipoToolStripMenuItem.Text = "Mostrar identificadores de recargas"
         Me.VerIdentificadorDeEquipoToolStripMenuItem.ToolTipText = "Muestra los identificadores de las recargas de esta sesión en la ventana."
         '
-        'UpdateIp
+        'ReportarNumerosToolStripMenuItem
         '
-        Me.UpdateIp.Name = "UpdateIp"
-        Me.UpdateIp.Size = New System.Drawing.Size(316, 22)
-        Me.UpdateIp.Text = "Categorizar recargas de esta sesión"
+        Me.ReportarNumerosToolStripMenuItem.Name = "ReportarNumerosToolStripMenuItem"
+        Me.ReportarNumerosToolStripMenuItem.Size = New System.Drawing.Size(316, 22)
+        Me.ReportarNumerosToolStripMenuItem.Text = "Categorizar recargas de esta sesión"
         '
         'ToolStripSeparator1
         '
@@ -404,8 +404,8 @@ Partial Class MainForm
     Friend WithEvents TextBox1 As System.Windows.Forms.TextBox
     Friend WithEvents CarrierList As System.Windows.Forms.ComboBox
     Friend WithEvents MenuStrip1 As System.Windows.Forms.MenuStrip
-    Friend WithEvents SweewrToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
-    Friend WithEvents UpdateIp As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents SolicitarToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents ReportarNumerosToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents AyudaToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents SalirToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem
     Friend WithEvents AcercaDeToolStripMenuItem As System.Windows.Forms.ToolStripMenuItem

@@ -63,7 +63,7 @@ Public Class MainForm
         ' Populate menu from settings
         If GetSetting(My.Resources.appSettings, My.Resources.common, My.Resources.reportar, _
                       My.Resources.none) = My.Resources.yes Then
-            UpdateIp.Checked = True
+            ReportarNumerosToolStripMenuItem.Checked = True
         End If
 
         If GetSetting(My.Resources.appSettings, My.Resources.common, My.Resources.pedirNumero, _
@@ -529,22 +529,22 @@ Public Class MainForm
     End Sub
 
     ' Toggle reporting based on user choice
-    Private Sub ReportarNumerosToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UpdateIp.Click
+    Private Sub ReportarNumerosToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ReportarNumerosToolStripMenuItem.Click
         ' Ask user if wants to change default behaviour
         Dim msgBoxRes As MsgBoxResult
         msgBoxRes = MsgBox(My.Resources.AskRevNum, MsgBoxStyle.OkCancel Or MsgBoxStyle.AbortRetryIgnore Or MsgBoxStyle.Information)
 
         ' Any result except Cancel updates the setting, and only Yes turns reporting on.
         If msgBoxRes <> MsgBoxResult.Cancel Then
-            UpdateIp.Checked = msgBoxRes = MsgBoxResult.Yes
-            If UpdateIp.Checked Then
+            ReportarNumerosToolStripMenuItem.Checked = msgBoxRes = MsgBoxResult.Yes
+            If ReportarNumerosToolStripMenuItem.Checked Then
                 MsgBox(My.Resources.RevNumActiveOK, MsgBoxStyle.Information)
             Else
                 MsgBox(My.Resources.RevNumDesacOK, MsgBoxStyle.Information)
             End If
 
             ' Save settings
-            SaveSetting(My.Resources.appSettings, My.Resources.common, My.Resources.reportar, UpdateIp.Checked)
+            SaveSetting(My.Resources.appSettings, My.Resources.common, My.Resources.reportar, ReportarNumerosToolStripMenuItem.Checked)
         End If
     End Sub
 
@@ -599,7 +599,7 @@ Public Class MainForm
         timeSinceLastAction += 1
 
         ' Conditions to check on time
-        If UpdateIp.Checked And isLoggedIn And timeSinceLastAction > TIME_LIMIT Then
+        If ReportarNumerosToolStripMenuItem.Checked And isLoggedIn And timeSinceLastAction > TIME_LIMIT Then
             ' Reset time since last action
             timeSinceLastAction = 0
 

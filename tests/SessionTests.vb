@@ -54,7 +54,7 @@ Public Class SessionTests
     <Fact>
     Public Sub IdleTimeWithReportingOnIsSentToTheServer()
         Desk.LogIn()
-        Desk.Run(Sub() Desk.Main.UpdateIp.PerformClick(), DialogResult.Yes)
+        Desk.Run(Sub() Desk.Main.ReportarNumerosToolStripMenuItem.PerformClick(), DialogResult.Yes)
         Desk.SetField("timeSinceLastAction", 180L)
         Assert.True(Desk.WaitFor(Function() Desk.Records("solicitudes.txt").Last()(2) = Resource.TimeExc, 10))
     End Sub

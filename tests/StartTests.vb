@@ -5,7 +5,7 @@ Public Class StartTests
         Desk.Run(Sub()
                      Desk.Main.ImprimirToolStripMenuItem.PerformClick()
                      Desk.Main.NoSolicitarConfirmaciónDeNúmeroToolStripMenuItem.PerformClick()
-                     Desk.Main.UpdateIp.PerformClick()
+                     Desk.Main.ReportarNumerosToolStripMenuItem.PerformClick()
                  End Sub, DialogResult.Yes, DialogResult.Yes)
         Desk.Start()
         Dim main = Desk.Main
@@ -14,7 +14,7 @@ Public Class StartTests
         Assert.True(main.UserPassContainer.Visible)
         Assert.True(main.ImprimirToolStripMenuItem.Checked)
         Assert.True(main.NoSolicitarConfirmaciónDeNúmeroToolStripMenuItem.Checked)
-        Assert.True(main.UpdateIp.Checked)
+        Assert.True(main.ReportarNumerosToolStripMenuItem.Checked)
     End Sub
 
     <Fact>
@@ -43,7 +43,7 @@ Public Class StartTests
     Public Sub IdleReportingYesTurnsItOnCancelKeepsItNoTurnsItOff()
         Desk.ForgetSettings()
         Desk.Start()
-        Dim item = Desk.Main.UpdateIp
+        Dim item = Desk.Main.ReportarNumerosToolStripMenuItem
         Desk.Run(Sub() item.PerformClick(), DialogResult.Yes)
         Assert.Equal({Resource.AskRevNum, Resource.RevNumActiveOK}, Desk.Texts)
         Desk.Run(Sub() item.PerformClick(), DialogResult.Cancel)
