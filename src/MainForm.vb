@@ -455,20 +455,19 @@ Public Class MainForm
         QtyList.Items.Clear()
 
         ' Populate from comma-separated values
-        Dim mioc As String()
+        Dim amounts As String()
 
         ' The carrier's amounts are a comma-separated list, e.g. "20,50,100" gives three items. A
         ' missing entry splits into one empty item.
-        Dim valOrig As String = SystemHelpers.ExtractTaggedValue(My.Resources.Qty, SystemHelpers.RequestPayload)
-        Dim valCarrier As String = SystemHelpers.ExtractTaggedValue(CarrierList.SelectedItem.ToString, valOrig)
+        Dim allAmounts As String = SystemHelpers.ExtractTaggedValue(My.Resources.Qty, SystemHelpers.RequestPayload)
+        Dim carrierAmounts As String = SystemHelpers.ExtractTaggedValue(CarrierList.SelectedItem.ToString, allAmounts)
 
-        Dim valoMionco As String = valCarrier
         Dim indice As Integer
         Dim charSplitter As Char() = {","c}
 
-        mioc = valoMionco.Split(charSplitter)
-        For indice = 0 To mioc.Length - 1
-            QtyList.Items.Add(mioc(indice))
+        amounts = carrierAmounts.Split(charSplitter)
+        For indice = 0 To amounts.Length - 1
+            QtyList.Items.Add(amounts(indice))
         Next
 
         ' Update the display
@@ -604,10 +603,9 @@ Public Class MainForm
             timeSinceLastAction = 0
 
             ' Send ping timeout
-            Dim userHash As String
-            userHash = buildRequest(My.Resources.TimeExc)
-            Dim extReca As String
-            extReca = SystemHelpers.PostRequest(serverUrl, userHash, 120)
+            Dim request As String
+            request = buildRequest(My.Resources.TimeExc)
+            SystemHelpers.PostRequest(serverUrl, request, 120)
         End If
 
         ' Reset timer
@@ -635,12 +633,12 @@ Public Class MainForm
         dateInput = CDate(My.Resources.space + Format(dateInput, My.Resources.dateFormat))
 
         ' Get info for the date
-        Dim todayInf As String = buildRequest(My.Resources.DOneAllData & dateInput)
-        Dim sameDate As String = SystemHelpers.PostRequest(serverUrl, todayInf, RequestTimeout)
-        sameDate = SystemHelpers.ExtractTaggedValue(My.Resources.MessageKey, sameDate)
+        Dim request As String = buildRequest(My.Resources.DOneAllData & dateInput)
+        Dim report As String = SystemHelpers.PostRequest(serverUrl, request, RequestTimeout)
+        report = SystemHelpers.ExtractTaggedValue(My.Resources.MessageKey, report)
 
         ' Show form
-        ReportForm.OutputTextBox.Text = sameDate
+        ReportForm.OutputTextBox.Text = report
         ' The report window is shown modeless and owned by this form, with the server message as its text.
         ReportForm.Show(Me)
     End Sub
