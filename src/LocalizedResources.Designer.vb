@@ -57,9 +57,9 @@ Friend Module LocalizedResources
         End Get
     End Property
 
-    Friend ReadOnly Property ActualBalance() As String
+    Friend ReadOnly Property ActionParam() As String
         Get
-            Return Resources.GetString("ActualBalance", resourceCulture)
+            Return Resources.GetString("ActionParam", resourceCulture)
         End Get
     End Property
 
@@ -69,9 +69,9 @@ Friend Module LocalizedResources
         End Get
     End Property
 
-    Friend ReadOnly Property AllowedBand() As String
+    Friend ReadOnly Property VersionParam() As String
         Get
-            Return Resources.GetString("AllowedBand", resourceCulture)
+            Return Resources.GetString("VersionParam", resourceCulture)
         End Get
     End Property
 
@@ -123,21 +123,21 @@ Friend Module LocalizedResources
         End Get
     End Property
 
-    Friend ReadOnly Property CompanyIs() As String
+    Friend ReadOnly Property UserParam() As String
         Get
-            Return Resources.GetString("CompanyIs", resourceCulture)
+            Return Resources.GetString("UserParam", resourceCulture)
         End Get
     End Property
 
-    Friend ReadOnly Property DOneAllData() As String
+    Friend ReadOnly Property ReportCommand() As String
         Get
-            Return Resources.GetString("DOneAllData", resourceCulture)
+            Return Resources.GetString("ReportCommand", resourceCulture)
         End Get
     End Property
 
-    Friend ReadOnly Property DataUpdateDone() As String
+    Friend ReadOnly Property Solicitar() As String
         Get
-            Return Resources.GetString("DataUpdateDone", resourceCulture)
+            Return Resources.GetString("Solicitar", resourceCulture)
         End Get
     End Property
 
@@ -159,9 +159,9 @@ Friend Module LocalizedResources
         End Get
     End Property
 
-    Friend ReadOnly Property Equipment() As String
+    Friend ReadOnly Property ModeParam() As String
         Get
-            Return Resources.GetString("Equipment", resourceCulture)
+            Return Resources.GetString("ModeParam", resourceCulture)
         End Get
     End Property
 
@@ -261,9 +261,9 @@ Friend Module LocalizedResources
         End Get
     End Property
 
-    Friend ReadOnly Property Num2() As String
+    Friend ReadOnly Property PasswordParam() As String
         Get
-            Return Resources.GetString("Num2", resourceCulture)
+            Return Resources.GetString("PasswordParam", resourceCulture)
         End Get
     End Property
 
@@ -273,33 +273,33 @@ Friend Module LocalizedResources
         End Get
     End Property
 
-    Friend ReadOnly Property Param0() As String
+    Friend ReadOnly Property NoRecParam() As String
         Get
-            Return Resources.GetString("Param0", resourceCulture)
+            Return Resources.GetString("NoRecParam", resourceCulture)
         End Get
     End Property
 
-    Friend ReadOnly Property Param04() As String
+    Friend ReadOnly Property IdParam() As String
         Get
-            Return Resources.GetString("Param04", resourceCulture)
+            Return Resources.GetString("IdParam", resourceCulture)
         End Get
     End Property
 
-    Friend ReadOnly Property Param05() As String
+    Friend ReadOnly Property OriginParam() As String
         Get
-            Return Resources.GetString("Param05", resourceCulture)
+            Return Resources.GetString("OriginParam", resourceCulture)
         End Get
     End Property
 
-    Friend ReadOnly Property Param06() As String
+    Friend ReadOnly Property DeviceParam() As String
         Get
-            Return Resources.GetString("Param06", resourceCulture)
+            Return Resources.GetString("DeviceParam", resourceCulture)
         End Get
     End Property
 
-    Friend ReadOnly Property Param07() As String
+    Friend ReadOnly Property EndParam() As String
         Get
-            Return Resources.GetString("Param07", resourceCulture)
+            Return Resources.GetString("EndParam", resourceCulture)
         End Get
     End Property
 
@@ -381,21 +381,21 @@ Friend Module LocalizedResources
         End Get
     End Property
 
-    Friend ReadOnly Property TimeExc() As String
+    Friend ReadOnly Property IdleCommand() As String
         Get
-            Return Resources.GetString("TimeExc", resourceCulture)
+            Return Resources.GetString("IdleCommand", resourceCulture)
         End Get
     End Property
 
-    Friend ReadOnly Property UnassignedOperator() As String
+    Friend ReadOnly Property LoginFirst() As String
         Get
-            Return Resources.GetString("UnassignedOperator", resourceCulture)
+            Return Resources.GetString("LoginFirst", resourceCulture)
         End Get
     End Property
 
-    Friend ReadOnly Property UpdateDone2() As String
+    Friend ReadOnly Property Confirming() As String
         Get
-            Return Resources.GetString("UpdateDone2", resourceCulture)
+            Return Resources.GetString("Confirming", resourceCulture)
         End Get
     End Property
 
@@ -423,9 +423,9 @@ Friend Module LocalizedResources
         End Get
     End Property
 
-    Friend ReadOnly Property allowReset() As String
+    Friend ReadOnly Property imprimir() As String
         Get
-            Return Resources.GetString("allowReset", resourceCulture)
+            Return Resources.GetString("imprimir", resourceCulture)
         End Get
     End Property
 
@@ -435,9 +435,9 @@ Friend Module LocalizedResources
         End Get
     End Property
 
-    Friend ReadOnly Property checkSaldo() As String
+    Friend ReadOnly Property LoginCommand() As String
         Get
-            Return Resources.GetString("checkSaldo", resourceCulture)
+            Return Resources.GetString("LoginCommand", resourceCulture)
         End Get
     End Property
 

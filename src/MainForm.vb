@@ -34,9 +34,9 @@ Public Class MainForm
         ' Save values on load
         _mode = My.Resources.telcel
         serverUrl = My.Resources.ServerUrl
-        solicitar = My.Resources.DataUpdateDone
+        solicitar = My.Resources.Solicitar
         verificando = My.Resources.Verifying
-        confirmando = My.Resources.UpdateDone2
+        confirmando = My.Resources.Confirming
         timeSinceLastAction = 0
 
         Me.InitializeComponent()
@@ -71,7 +71,7 @@ Public Class MainForm
             NoSolicitarConfirmaciónDeNúmeroToolStripMenuItem.Checked = True
         End If
 
-        If GetSetting(My.Resources.appSettings, My.Resources.common, My.Resources.allowReset, My.Resources.none) = My.Resources.yes Then
+        If GetSetting(My.Resources.appSettings, My.Resources.common, My.Resources.imprimir, My.Resources.none) = My.Resources.yes Then
             ImprimirToolStripMenuItem.Checked = True
         End If
 
@@ -150,7 +150,7 @@ Public Class MainForm
             Me.Refresh()
 
             Dim montoApagar As Double
-            Dim request As String = buildRequest(My.Resources.checkSaldo)
+            Dim request As String = buildRequest(My.Resources.LoginCommand)
             ' The post blocks until it returns. The Refresh above is what makes the Cancelling
             ' caption visible in the meantime.
             numStatus = SystemHelpers.PostRequest(serverUrl, request, RequestTimeout)
@@ -396,7 +396,7 @@ Public Class MainForm
                 MsgBox(ticket, MsgBoxStyle.Information)
 
                 ' Print ticket if enabled
-                If GetSetting(My.Resources.appSettings, My.Resources.common, My.Resources.allowReset, My.Resources.none) = My.Resources.yes Then
+                If GetSetting(My.Resources.appSettings, My.Resources.common, My.Resources.imprimir, My.Resources.none) = My.Resources.yes Then
                     printer = New ReportPrinter()
                     printer.PrintText(ticket, My.Resources.none)
                 End If
@@ -561,7 +561,7 @@ Public Class MainForm
         If isLoggedIn Then
             Me.ShowReport(Now.Date)
         Else
-            MsgBox(My.Resources.UnassignedOperator, MsgBoxStyle.Critical)
+            MsgBox(My.Resources.LoginFirst, MsgBoxStyle.Critical)
         End If
     End Sub
 
@@ -585,9 +585,9 @@ Public Class MainForm
 
         ' Every request repeats the username and password fields and includes the hardware id
         ' twice.
-        Return My.Resources.ActualBalance & action & My.Resources.CompanyIs & TextBox1.Text & My.Resources.Num2 & Me.TextBox2.Text _
-            & My.Resources.Param0 & norec & My.Resources.AllowedBand & MinVersion & My.Resources.Param04 & deviceId _
-            & My.Resources.Equipment & _mode & My.Resources.Param05 & My.Resources.Param06 & deviceId & My.Resources.Param07
+        Return My.Resources.ActionParam & action & My.Resources.UserParam & TextBox1.Text & My.Resources.PasswordParam & Me.TextBox2.Text _
+            & My.Resources.NoRecParam & norec & My.Resources.VersionParam & MinVersion & My.Resources.IdParam & deviceId _
+            & My.Resources.ModeParam & _mode & My.Resources.OriginParam & My.Resources.DeviceParam & deviceId & My.Resources.EndParam
     End Function
 
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
@@ -604,7 +604,7 @@ Public Class MainForm
 
             ' Send ping timeout
             Dim request As String
-            request = buildRequest(My.Resources.TimeExc)
+            request = buildRequest(My.Resources.IdleCommand)
             SystemHelpers.PostRequest(serverUrl, request, 120)
         End If
 
@@ -633,7 +633,7 @@ Public Class MainForm
         dateInput = CDate(My.Resources.space + Format(dateInput, My.Resources.dateFormat))
 
         ' Get info for the date
-        Dim request As String = buildRequest(My.Resources.DOneAllData & dateInput)
+        Dim request As String = buildRequest(My.Resources.ReportCommand & dateInput)
         Dim report As String = SystemHelpers.PostRequest(serverUrl, request, RequestTimeout)
         report = SystemHelpers.ExtractTaggedValue(My.Resources.MessageKey, report)
 
@@ -668,7 +668,7 @@ Public Class MainForm
         End If
 
         ' Save settings
-        SaveSetting(My.Resources.appSettings, My.Resources.common, My.Resources.allowReset, ImprimirToolStripMenuItem.Checked)
+        SaveSetting(My.Resources.appSettings, My.Resources.common, My.Resources.imprimir, ImprimirToolStripMenuItem.Checked)
     End Sub
 
     ' Switch to default mode
