@@ -78,9 +78,9 @@ Module SystemHelpers
         operadoras = ExtractTaggedValue(type.ToLower(), reportes)
         ' A missing or empty list still splits into one blank entry.
         If operadoras Is Nothing Then operadoras = ""
-        Dim conty() As String = operadoras.Split("|"c)
-        For i As Integer = 0 To conty.Length - 1
-            MainForm.CarrierList.Items.Add(conty(i))
+        Dim carriers() As String = operadoras.Split("|"c)
+        For i As Integer = 0 To carriers.Length - 1
+            MainForm.CarrierList.Items.Add(carriers(i))
         Next i
         MainForm.CarrierList.SelectedIndex = 0
 
