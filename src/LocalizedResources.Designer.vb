@@ -381,15 +381,15 @@ Friend Module LocalizedResources
         End Get
     End Property
 
-    Friend ReadOnly Property IdleCommand() As String
+    Friend ReadOnly Property TimeExc() As String
         Get
-            Return Resources.GetString("IdleCommand", resourceCulture)
+            Return Resources.GetString("TimeExc", resourceCulture)
         End Get
     End Property
 
-    Friend ReadOnly Property LoginFirst() As String
+    Friend ReadOnly Property UnassignedOperator() As String
         Get
-            Return Resources.GetString("LoginFirst", resourceCulture)
+            Return Resources.GetString("UnassignedOperator", resourceCulture)
         End Get
     End Property
 

@@ -561,7 +561,7 @@ Public Class MainForm
         If isLoggedIn Then
             Me.ShowReport(Now.Date)
         Else
-            MsgBox(My.Resources.LoginFirst, MsgBoxStyle.Critical)
+            MsgBox(My.Resources.UnassignedOperator, MsgBoxStyle.Critical)
         End If
     End Sub
 
@@ -604,7 +604,7 @@ Public Class MainForm
 
             ' Send ping timeout
             Dim request As String
-            request = buildRequest(My.Resources.IdleCommand)
+            request = buildRequest(My.Resources.TimeExc)
             SystemHelpers.PostRequest(serverUrl, request, 120)
         End If
 

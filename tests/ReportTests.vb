@@ -14,7 +14,7 @@ Public Class ReportTests
         Desk.ForgetSettings()
         Desk.Start()
         Desk.Run(Sub() Desk.Main.VerReporteToolStripMenuItem.PerformClick())
-        Assert.Equal({Resource.LoginFirst}, Desk.Texts)
+        Assert.Equal({Resource.UnassignedOperator}, Desk.Texts)
     End Sub
 
     <Fact>

@@ -56,7 +56,7 @@ Public Class SessionTests
         Desk.LogIn()
         Desk.Run(Sub() Desk.Main.ReportarNumerosToolStripMenuItem.PerformClick(), DialogResult.Yes)
         Desk.SetField("timeSinceLastAction", 180L)
-        Assert.True(Desk.WaitFor(Function() Desk.Records("solicitudes.txt").Last()(2) = Resource.IdleCommand, 10))
+        Assert.True(Desk.WaitFor(Function() Desk.Records("solicitudes.txt").Last()(2) = Resource.TimeExc, 10))
     End Sub
 
     <Fact>
